@@ -109,10 +109,10 @@ Public Class IntraBankTransfer
         IS_TRANPASSWORD_REQUIRED = IIf(Session("IS_TRANPASSWORD_REQUIRED").ToString = 0, False, True)
         PopulateAccountTypeList()
         If SessionHelper.IsProfilePasswordRequired Then
-            MessageBox.AddDeleteConfirmation(uxDeleteConfirm)
+            MessageBox.AddDeleteConfirmation(uxDeleteFinal)
 
         Else
-            MessageBox.AddDeleteConfirmation(uxDeleteFinal)
+            MessageBox.AddDeleteConfirmation(uxDeleteConfirm)
         End If
 
     End Sub

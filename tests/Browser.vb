@@ -25,7 +25,7 @@ Public Class Browser
     End Sub
 
     Public Sub Click(ByVal button As String, ParamArray values() As String)
-        Post(values.Concat({Prefix & button & "=" & button}))
+        Post(values.Concat({If(button.Contains("$"), button, Prefix & button) & "=" & button}))
     End Sub
 
     Public Sub PostBack(ByVal target As String, ByVal argument As String, ParamArray values() As String)
@@ -91,5 +91,33 @@ Public Class Browser
 
     Public Function Value(ByVal id As String) As String
         Return If(Attribute(Tag(id), "value"), "")
+    End Function
+
+    ''' <summary>Registers a beneficiary through Add Beneficiary.</summary>
+    Public Sub Register(ByVal name As String, ByVal accountNo As String)
+        Choose("uxManageBeneficiary")
+        Click("uxRegBenefeciary", "uxBeneficiaryName=" & name, "uxBeneficiaryAcNo=" & accountNo)
+        If Not Message.StartsWith("Intra Bank Beneficiary registered successfully") Then Throw New Exception(Message)
+    End Sub
+
+    ''' <summary>The account numbers in the page of the grid that is shown.</summary>
+    Public Function GridAccounts() As List(Of String)
+        Return Regex.Matches(Html, "<td>(\d+)</td>").Cast(Of Match).Select(Function(m) m.Groups(1).Value).ToList()
+    End Function
+
+    ''' <summary>Clicks Select in the grid's row of the account number, paging on until it shows.</summary>
+    Public Sub SelectRow(ByVal grid As String, ByVal accountNo As String)
+        For page = 2 To 10
+            If GridAccounts().Contains(accountNo) Then Exit For
+            PostBack(grid, "Page$" & page)
+        Next
+        Click(Regex.Match(Html, "<td>" & accountNo & "</td>.*?<input type=""submit"" name=""([^""]+)""", RegexOptions.Singleline).Groups(1).Value)
+    End Sub
+
+    ''' <summary>The OTP last sent to the client for the mode, read from the outbox of the SMS and e-mail gateway stand-in.</summary>
+    Public Shared Function LastOtp(ByVal clientId As String, ByVal mode As Integer) As String
+        Dim outbox = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "src", "App_Data", "outbox.txt")
+        Dim sent = IO.File.ReadAllLines(outbox).Last(Function(line) line.Contains(String.Format("@p_PassMode : {0} |@p_ClientID : {1} |", mode, clientId)))
+        Return Regex.Match(sent, "@p_OTP : (\d+)").Groups(1).Value
     End Function
 End Class
