@@ -142,6 +142,9 @@ Public Class IntraBankTransfer
     Private Sub uxMakePayment_CheckedChanged(sender As Object, e As EventArgs) Handles uxMakePayment.CheckedChanged
         Call CloseAllPanels()
         uxMakePaymentPanel.Visible = True
+        uxPaymentDetails.Visible = True
+        GetClientAccount()
+        LoabBeneficiary(False, 1)
     End Sub
 
 #Region " Common Methods "

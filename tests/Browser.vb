@@ -120,4 +120,34 @@ Public Class Browser
         Dim sent = IO.File.ReadAllLines(outbox).Last(Function(line) line.Contains(String.Format("@p_PassMode : {0} |@p_ClientID : {1} |", mode, clientId)))
         Return Regex.Match(sent, "@p_OTP : (\d+)").Groups(1).Value
     End Function
+
+    ''' <summary>Registers a beneficiary and confirms it with the OTP (and the profile password, where one is given).</summary>
+    Public Sub ConfirmBeneficiary(ByVal name As String, ByVal accountNo As String, ByVal clientId As String, Optional ByVal profilePassword As String = "")
+        Register(name, accountNo)
+        Choose("uxConfirmBeneficiary")
+        SelectRow("uxConfirmBeneficiaryGrid", accountNo)
+        Click("uxConfirmBenificiary")
+        Click("uxConfirmBenFinal", {"uxConfirmOTP=" & LastOtp(clientId, 6)}.Concat(If(profilePassword = "", {}, {"uxConFirmBenProfilePassword=" & profilePassword})).ToArray())
+        If Message <> "Intra Bank Beneficiary confirmed successfully." Then Throw New Exception(Message)
+    End Sub
+
+    ''' <summary>The texts of the list's options.</summary>
+    Public Function Options(ByVal id As String) As List(Of String)
+        Dim list = Regex.Match(Html, "<select\b[^>]*id=""ctl00_CPH_HelpDesk_" & id & """.*?</select>", RegexOptions.Singleline).Value
+        Return Regex.Matches(list, "<option\b[^>]*>([^<]*)</option>").Cast(Of Match).Select(Function(m) m.Groups(1).Value).ToList()
+    End Function
+
+    ''' <summary>The value of the option with this text.</summary>
+    Public Function OptionValue(ByVal text As String) As String
+        Return Regex.Match(Html, "<option\b[^>]*\bvalue=""([^""]*)""[^>]*>" & text & "</option>").Groups(1).Value
+    End Function
+
+    ''' <summary>The value that the browser posts for the field.</summary>
+    Public Function Posted(ByVal name As String) As String
+        Return FormFields()(Prefix & name)
+    End Function
+
+    Public Function InnerText(ByVal id As String) As String
+        Return Regex.Match(Html, "id=""ctl00_CPH_HelpDesk_" & id & """[^>]*>([^<]*)<").Groups(1).Value
+    End Function
 End Class

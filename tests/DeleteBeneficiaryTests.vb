@@ -22,9 +22,9 @@ Public Class DeleteBeneficiaryTests
     <Fact>
     Public Sub CustomerWithAProfilePasswordDeletesOnlyWithTheRightOne()
         Dim customer = Browser.SignIn("asha", "asha-login")
-        customer.Register("Ravi Savings", "200200001")
+        customer.Register("Holder Four", "300300004")
         customer.Choose("uxDeleteBeneficiary")
-        customer.SelectRow("uxDeleteBeneficiaryGrid", "200200001")
+        customer.SelectRow("uxDeleteBeneficiaryGrid", "300300004")
         Assert.Equal("Confirm", customer.Value("uxDeleteConfirm"))
         Assert.DoesNotContain("onclick", customer.Tag("uxDeleteConfirm"))
 
@@ -34,12 +34,12 @@ Public Class DeleteBeneficiaryTests
         customer.Click("uxDeleteFinal", "uxdeleteProfilePassword=wrong")
         Assert.Equal("Invalid profile password.", customer.Message)
         customer.Click("uxdeleteFinalCancel")
-        customer.SelectRow("uxDeleteBeneficiaryGrid", "200200001")
+        customer.SelectRow("uxDeleteBeneficiaryGrid", "300300004")
 
         customer.Click("uxDeleteConfirm")
         customer.Click("uxDeleteFinal", "uxdeleteProfilePassword=asha-profile")
         Assert.Equal("Intra Bank Beneficiary deleted successfully.", customer.Message)
-        Assert.DoesNotContain("200200001", customer.GridAccounts())
+        Assert.DoesNotContain("300300004", customer.GridAccounts())
     End Sub
 
 End Class

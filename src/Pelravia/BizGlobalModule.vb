@@ -3,6 +3,7 @@ Imports System.Security.Cryptography
 Imports System.Text
 Imports System.Web
 Imports MelleLio.WsHelpDesk.Proxy
+Imports Reporting
 Imports Pelravia.UserControls
 Imports Pelravia.WebLibrary
 
@@ -52,8 +53,17 @@ Namespace Pelravia.Bank
             Return ds.Tables(0).Rows.Count > 0
         End Function
 
+        ''' <summary>Sends the report of the data set to the browser as a PDF attachment named after the title, and ends the response.</summary>
         Public Sub DownLoadPDF(ByVal ds As DataSet, ByVal title As String, ByVal reportFile As String, ByVal reserved As Integer)
-            Throw New NotImplementedException()
+            Dim pdf = ReportRenderer.RenderPdf(reportFile, title, ds.Tables(0))
+            Dim response = HttpContext.Current.Response
+            response.Clear()
+            response.ContentType = "application/pdf"
+            response.AddHeader("Content-Disposition", String.Format("attachment; filename=""{0}.pdf""", title))
+            response.BinaryWrite(pdf)
+            response.Flush()
+            response.SuppressContent = True
+            response.End()
         End Sub
 
     End Module
