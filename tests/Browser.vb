@@ -11,7 +11,6 @@ Public Class Browser
 
     Public Property Html As String
     Public Property ContentType As String
-    Public Property Body As Byte()
 
     Public Shared Function SignIn(ByVal login As String, ByVal password As String) As Browser
         Dim browser As New Browser
@@ -44,9 +43,8 @@ Public Class Browser
     Private Sub Send(ByVal url As String, ByVal values As IEnumerable(Of String))
         Dim content = New FormUrlEncodedContent(values.Select(Function(v) New KeyValuePair(Of String, String)(v.Substring(0, v.IndexOf("="c)), v.Substring(v.IndexOf("="c) + 1))))
         Dim response = Client.PostAsync(BaseUrl & url, content).Result
-        Body = response.Content.ReadAsByteArrayAsync().Result
         ContentType = response.Content.Headers.ContentType?.MediaType
-        Html = Text.Encoding.UTF8.GetString(Body)
+        Html = Text.Encoding.UTF8.GetString(response.Content.ReadAsByteArrayAsync().Result)
         If response.StatusCode = HttpStatusCode.InternalServerError Then Throw New Exception("The site failed: " & Html)
     End Sub
 
@@ -114,10 +112,14 @@ Public Class Browser
         Click(Regex.Match(Html, "<td>" & accountNo & "</td>.*?<input type=""submit"" name=""([^""]+)""", RegexOptions.Singleline).Groups(1).Value)
     End Sub
 
-    ''' <summary>The OTP last sent to the client for the mode, read from the outbox of the SMS and e-mail gateway stand-in.</summary>
+    ''' <summary>The lines of the outbox that the SMS and e-mail gateway stand-in writes.</summary>
+    Public Shared Function Outbox() As String()
+        Return IO.File.ReadAllLines(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "src", "App_Data", "outbox.txt"))
+    End Function
+
+    ''' <summary>The OTP last sent to the client for the mode, read from the outbox.</summary>
     Public Shared Function LastOtp(ByVal clientId As String, ByVal mode As Integer) As String
-        Dim outbox = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "src", "App_Data", "outbox.txt")
-        Dim sent = IO.File.ReadAllLines(outbox).Last(Function(line) line.Contains(String.Format("@p_PassMode : {0} |@p_ClientID : {1} |", mode, clientId)))
+        Dim sent = Outbox().Last(Function(line) line.Contains(String.Format("@p_PassMode : {0} |@p_ClientID : {1} |", mode, clientId)))
         Return Regex.Match(sent, "@p_OTP : (\d+)").Groups(1).Value
     End Function
 

@@ -46,8 +46,7 @@ Public Class PaymentTests
         Assert.Contains("(FromAccNo: 100100001)", customer.Html)
         Assert.Contains("(ToAccNo: 200200001)", customer.Html)
         Assert.Contains("(Amount: 1500)", customer.Html)
-        Dim outbox = IO.File.ReadAllLines(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "src", "App_Data", "outbox.txt"))
-        Assert.EndsWith("@p_PassMode : 4 |@p_ClientID : CL1001 |@p_Amount : 1500 |@p_FromAcNo : 100100001 |@p_ToAcNo : 200200001 |", outbox.Last())
+        Assert.EndsWith("@p_PassMode : 4 |@p_ClientID : CL1001 |@p_Amount : 1500 |@p_FromAcNo : 100100001 |@p_ToAcNo : 200200001 |", Browser.Outbox().Last())
         Assert.Equal({debitBefore - 1500, creditBefore + 1500}, {Balance("asha", "1"), Balance("ravi", "4")})
     End Sub
 
