@@ -20,7 +20,6 @@ Namespace MelleLio.WsHelpDesk
             If customer Is Nothing Then
                 If context.Request.HttpMethod = "POST" Then
                     context.Session.Abandon()
-                    context.Response.StatusCode = 401
                     context.Response.Write("<p>Invalid login or password.</p>")
                 End If
                 context.Response.Write("<form method=""post""><input name=""login"" placeholder=""Login""> <input name=""password"" type=""password"" placeholder=""Password""> <input type=""submit"" value=""Sign in""></form>")
