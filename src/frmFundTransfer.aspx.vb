@@ -163,9 +163,9 @@ Public Class IntraBankTransfer
     End Sub
 
     Private Sub LoabBeneficiary(ByVal IsForConfirmation As Boolean, Optional ByVal IsList As Int16 = 0)
+        Dim objFundTransfer As New MelleLio.WsHelpDesk.Proxy.FundTransferClient
         Try
             Dim ds As DataSet
-            Dim objFundTransfer As New MelleLio.WsHelpDesk.Proxy.FundTransferClient
             ds = New DataSet
 
             If IsList = 0 Then
@@ -227,6 +227,7 @@ Public Class IntraBankTransfer
 
             objFundTransfer.Close()
         Catch ex As Exception
+            objFundTransfer.Abort()
             MessageBox.Show(ex.Message, eMessageType.Error)
         End Try
 
@@ -242,6 +243,7 @@ Public Class IntraBankTransfer
             Dim objFundTransfer As New MelleLio.WsHelpDesk.Proxy.FundTransferClient
             Dim Status As String
             Status = objFundTransfer.RegisterBeneficiary(SessionHelper.User.UserId, False, uxBeneficiaryName.Text, uxBeneficiaryAcNo.Text, "")
+            objFundTransfer.Close()
             If IsNumeric(Status) AndAlso CInt(Status) > 0 Then
                 MessageBox.Show(String.Format("Intra Bank Beneficiary registered successfully and your Beneficiary ID is [ {0} ]", Status.ToString()), eMessageType.Success)
                 PageHelper.ResetControls(, uxBeneficiaryName, uxBeneficiaryAcNo)
@@ -372,6 +374,7 @@ Public Class IntraBankTransfer
         ds = New DataSet
 
         ds = objFundTransfer.LoadBeneficiary(SessionHelper.User.UserId, False, True, BeneID, 0)
+        objFundTransfer.Close()
 
         If ds.Tables.Count > 0 Then
             If ds.Tables(0).Rows.Count > 0 Then
@@ -440,6 +443,7 @@ Public Class IntraBankTransfer
 
             Dim objFundTransfer As New MelleLio.WsHelpDesk.Proxy.FundTransferClient
             Dim Status = objFundTransfer.ConfirmBeneficiary(uxConfirmBeneID.Value, 6)
+            objFundTransfer.Close()
             If Status = "0" Then
                 uxConfirmBeneficiary_CheckedChanged(Nothing, Nothing)
                 MessageBox.Show(String.Format("Intra Bank Beneficiary confirmed successfully."), eMessageType.Success)
@@ -478,6 +482,7 @@ Public Class IntraBankTransfer
         ds = New DataSet
 
         ds = objFundTransfer.LoadBeneficiary(SessionHelper.User.UserId, False, False, BeneID, 0)
+        objFundTransfer.Close()
 
         If ds.Tables.Count > 0 Then
             If ds.Tables(0).Rows.Count > 0 Then
@@ -560,6 +565,7 @@ Public Class IntraBankTransfer
 
         Dim objFundTransfer As New MelleLio.WsHelpDesk.Proxy.AuthenticationClient
         Dim ds = objFundTransfer.GetHdAccountsAndMenus(SessionHelper.User.UserId, Session("ParentLoginId"))
+        objFundTransfer.Close()
 
         Me.uxPaymentFromAccount.Items.Clear()
         Me.uxPaymentFromAccount.Items.Insert(0, New ListItem("Select", -1))
@@ -622,6 +628,7 @@ Public Class IntraBankTransfer
 
             Dim objAuth As New MelleLio.WsHelpDesk.Proxy.AuthenticationClient
             ds = objAuth.AuthenticateTranPwd(UserName.Trim(), Pwd.Trim(), Session.SessionID, LoginInfo.ToString, 1)
+            objAuth.Close()
 
             If ds.Tables(0).Rows.Count > 0 Then
                 result = 1
@@ -672,6 +679,7 @@ Public Class IntraBankTransfer
 
         Dim objFundTransfer As New MelleLio.WsHelpDesk.Proxy.AuthenticationClient
         Dim ds = objFundTransfer.GetHdAccountsAndMenus(SessionHelper.User.UserId, Session("ParentLoginId"))
+        objFundTransfer.Close()
 
         If ds.Tables("Account").Rows.Count > 0 And uxPaymentFromAccount.SelectedValue <> -1 Then
 
@@ -705,6 +713,7 @@ Public Class IntraBankTransfer
     Private Sub PopulateAccountTypeList()
         Dim objAppSettings As New MelleLio.WsHelpDesk.Proxy.AppGlobalClient
         Dim ds = objAppSettings.GetAccountTypeList
+        objAppSettings.Close()
         Me.uxAccountType.Items.Clear()
         Me.uxAccountType.Items.Insert(0, New ListItem("Select", -1))
         If ds.Tables(0).Rows.Count > 0 Then
@@ -722,7 +731,7 @@ Public Class IntraBankTransfer
                 uxDeleteBeneficiaryDetails.Visible = False
                 uxDeleteBeneficiaryConfirm.Visible = True
                 uxDeleteBeneficiaryGrid.Visible = False
-                uxdeleteLoginID.Text = SessionHelper.LoggedInClientId
+                uxdeleteLoginID.Text = SessionHelper.User.LoginName
 
             Else
                 If Not IsOwnBeneficiary(uxDeleteBeneID.Value, False) Then
@@ -733,7 +742,8 @@ Public Class IntraBankTransfer
                 Dim Status As String
 
                 Status = objFundTransfer.DeleteBeneficiary(uxDeleteBeneID.Value)
-                If Status = 0 Then
+                objFundTransfer.Close()
+                If Status = "0" Then
                     uxDeleteBeneficiary_CheckedChanged(Nothing, Nothing)
                     MessageBox.Show(String.Format("Intra Bank Beneficiary deleted successfully."), eMessageType.Success)
                 Else
@@ -760,6 +770,7 @@ Public Class IntraBankTransfer
                 Dim Status As String
 
                 Status = objFundTransfer.DeleteBeneficiary(uxDeleteBeneID.Value)
+                objFundTransfer.Close()
                 If Status = "0" Then
                     uxDeleteBeneficiary_CheckedChanged(Nothing, Nothing)
                     MessageBox.Show(String.Format("Intra Bank Beneficiary deleted successfully."), eMessageType.Success)
@@ -782,6 +793,14 @@ Public Class IntraBankTransfer
             str.AppendFormat("@p_RefNo : {0} |", RefID)
             str.AppendFormat("@p_TranType : {0} |", TranType)
             ds = objFundTransfer.GetTransferDetail(str.ToString)
+            objFundTransfer.Close()
+            Dim objAuth As New MelleLio.WsHelpDesk.Proxy.AuthenticationClient
+            Dim accounts = objAuth.GetHdAccountsAndMenus(SessionHelper.User.UserId, Session("ParentLoginId")).Tables("Account")
+            objAuth.Close()
+            If ds.Tables(0).Rows.Count = 0 OrElse Not accounts.AsEnumerable().Any(Function(r) r("AccountNumberWithHead").ToString().Split("-"c)(0) = ds.Tables(0).Rows(0)("FromAccNo").ToString()) Then
+                MessageBox.Show("Invalid transfer reference.", eMessageType.Information)
+                Exit Sub
+            End If
             BizGlobalModule.DownLoadPDF(ds, "Internal Bank Transfer", "TransferSlip.rpt", 0)
 
         Catch ex As Exception

@@ -13,6 +13,10 @@ Namespace MelleLio.WsHelpDesk.Proxy
         ''' <summary>Closes the client; the stand-in holds no connection.</summary>
         Public Sub Close()
         End Sub
+
+        ''' <summary>Drops the client after a failure; the stand-in holds no connection.</summary>
+        Public Sub Abort()
+        End Sub
     End Class
 
     Public Class FundTransferClient

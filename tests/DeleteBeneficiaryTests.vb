@@ -29,7 +29,7 @@ Public Class DeleteBeneficiaryTests
         Assert.DoesNotContain("onclick", customer.Tag("uxDeleteConfirm"))
 
         customer.Click("uxDeleteConfirm")
-        Assert.Equal("CL1001", customer.Value("uxdeleteLoginID"))
+        Assert.Equal("asha", customer.Value("uxdeleteLoginID"))
         Assert.Contains("onclick=""return confirm(", customer.Tag("uxDeleteFinal"))
         customer.Click("uxDeleteFinal", "uxdeleteProfilePassword=wrong")
         Assert.Equal("Invalid profile password.", customer.Message)
